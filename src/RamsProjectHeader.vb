@@ -54,7 +54,7 @@ Public Class RamsProjectHeader
 
     <System.ComponentModel.Category("RAMS: Configure Header")> _
         <System.ComponentModel.Description("The custom client name to use instead of the one associated with the project.")> _
-    Public Property CustomClientName() As String
+    Public Property CustomClientName() As String = String.Empty
 
 
     ''' <summary>

@@ -74,12 +74,18 @@ Namespace Business
         End Property
 
         ''' <summary>
-        ''' An object with no columns yet takes them from TableName in the data source.
+        ''' An object with no columns yet takes them from TableName in the data source. New rows take
+        ''' the temporary keys -1, -2, ... as they are not saved.
         ''' </summary>
         Public Sub Add()
             If _rows.Columns.Count = 0 AndAlso DataSources.Connection IsNot Nothing Then
                 _rows = Query(String.Format("Select * From {0} Where 1 = 0", TableName), New Dictionary(Of String, Object))
             End If
+            With _rows.Columns(PrimaryKeyField)
+                .AutoIncrement = True
+                .AutoIncrementSeed = -1
+                .AutoIncrementStep = -1
+            End With
             _rows.Rows.Add(_rows.NewRow())
             _currentRowIndex = Count - 1
             RaiseEvent SetDefaultValues()
