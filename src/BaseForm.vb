@@ -53,9 +53,15 @@ Partial Public Class BaseForm
             Return _businessObject
         End Get
         Set(ByVal value As BusinessLayer)
-            ' Each assignment hooks the form to that object's events. Dispose unhooks only the
-            ' object held at that time.
+            ' Each assignment moves the form's handlers from the object held before to the new one.
+            If Not _businessObject Is Nothing Then
+                RemoveHandler _businessObject.AfterSave, AddressOf BusinessObject_AfterSave
+                RemoveHandler _businessObject.Navigated, AddressOf BusinessObject_Navigated
+                RemoveHandler _businessObject.EditingStateChanged, AddressOf BusinessObject_EditingStateChanged
+                RemoveHandler _businessObject.SetDefaultValues, AddressOf BusinessObject_SetDefaultValues
+            End If
             _businessObject = value
+            If _businessObject Is Nothing Then Return
 
             AddHandler _businessObject.AfterSave, AddressOf BusinessObject_AfterSave
             AddHandler _businessObject.Navigated, AddressOf BusinessObject_Navigated

@@ -10,7 +10,7 @@ Public Class RamsProjectHeader
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        If Me.DesignMode Then
+        If System.ComponentModel.LicenseManager.UsageMode = System.ComponentModel.LicenseUsageMode.Designtime Then
             ' don't initialize the form header if we're in design mode... this is NOT what we want to design.
             Return
         End If

@@ -272,7 +272,7 @@ Public Class RemediationSummaryPanel
     ''' PopulateOnFormLoad is None for lvwDetails, so this runs only when LoadData calls Requery.
     ''' </summary>
     Private Sub lvwDetails_ListPopulating(ByVal e As MicroFour.StrataFrame.UI.ListPopulatingEventArgs) Handles lvwDetails.ListPopulating
-        e.Parameters(0).Value = 0
+        e.Parameters(0).Value = RequirementKey
     End Sub
 
 

@@ -222,7 +222,7 @@ Public Class SelectVendorBaseForm
         Dim newVendorId As Integer = CType(cboSelectVendor.SelectedValue, Integer)
         VendorID = newVendorId
         ' The name must be set before the title is formatted, since the title reads VendorName.
-        SetVendorName(newVendorId)
+        SetVendorName(VendorID)
         ' With the default template and no vendor, the title reads "Vendor: <No Vendor Selected>".
         tcVendorSelection.Title = String.Format(VendorTitleTemplate, VendorName)
     End Sub

@@ -107,6 +107,16 @@ Public Class BaseFormTests
         Assert.That(form.Text, [Is].EqualTo("Remediation - None"))
     End Sub
 
+    <Test> Public Sub BusinessObject_ReplacedOrClearedNoLongerHearsTheOldObject()
+        Dim form = Shown(Configured(BaseForm.CreateSingleRecordForm(Of RamsProjectBaseForm)(2)))
+        Dim first = form.BusinessObject
+        Configured(form)
+
+        first.Add()
+        Assert.That(form.Text, [Is].EqualTo("Remediation - Scan network"))
+        form.BusinessObject = Nothing
+    End Sub
+
     <Test> Public Sub AfterSave_RaisesFormItemSavedWithIdAndRows()
         Dim form = Shown(Configured(BaseForm.CreateSingleRecordForm(Of RamsProjectBaseForm)(2)))
         Dim saved As FormItemSavedEventArgs = Nothing

@@ -34,15 +34,15 @@ Public Class RuleTests
     <Test> Public Sub Details_LoadOnlyWithVendorAndRequirementKey()
         Dim form = Shown(New ReqRemediationForm(3, 7))
         Dim panel = form.RemediationSummaryPanel1
-        Dim requeried As Integer
-        AddHandler panel.lvwDetails.ListPopulating, Sub() requeried += 1
+        Dim keys As New List(Of Object)
+        AddHandler panel.lvwDetails.ListPopulating, Sub(e) keys.Add(e.Parameters(0).Value)
 
         panel.LoadRemediation(3, 0, 7)
         panel.LoadRemediation(3, 2, 0)
-        Assert.That(requeried, [Is].EqualTo(0))
+        Assert.That(keys, [Is].Empty)
 
         panel.LoadRemediation(3, 2, 7)
-        Assert.That(requeried, [Is].EqualTo(1))
+        Assert.That(keys, [Is].EqualTo({7}))
     End Sub
 
     <Test> Public Sub ProjectHeader_UsesTheCustomClientNameAndThrowsWithoutOne()
