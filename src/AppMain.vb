@@ -50,7 +50,7 @@ Public NotInheritable Class AppMain
         ' Add startup form class to collection of startup forms
         e.Forms.Add(GetType(MainForm))
 
-        Localization.MessageKeyType = CType(0, MessageKeyDataType)
+        Localization.MessageKeyType = MessageKeyDataType.Standard
         ' The active language is looked up under the application's key, which here matches the
         ' namespace name.
         Localization.MessageLocaleID = Localization.GetActiveLanguage("ThemedContainerIconRedrawIssueExample")

@@ -280,7 +280,7 @@ Partial Public Class BaseForm
             commandQuery.Parameters.Add("@pk", SqlDbType.Int)
             commandQuery.Parameters("@pk").Value = id
 
-            BusinessObject.AppendDataTable(commandQuery, CType(1, AppendDataTableOptions))
+            BusinessObject.AppendDataTable(commandQuery, AppendDataTableOptions.ReplaceExistingRecords)
         End Using
 
         ' With navToID False, the current row stays where it was.
@@ -491,7 +491,7 @@ Partial Public Class BaseForm
         ' Precedence is supplied Data, then IDToLoad, then a new record. DataEntry alone only
         ' enables loading, so it ends up in the Add branch.
         If Not Data Is Nothing Then
-            BusinessObject.CopyDataFrom(Data, CType(0, BusinessCloneDataType))
+            BusinessObject.CopyDataFrom(Data, BusinessCloneDataType.ClearAndFill)
         ElseIf IDToLoad > 0 Then
             BusinessObject.FillByPrimaryKey(IDToLoad)
         Else
