@@ -209,7 +209,7 @@ Partial Public Class BaseForm
         _dataEntry = value
     End Sub
 
-    Public Sub SetIdToLoad(ByVal value As Integer)
+    Public Sub SetIDToLoad(ByVal value As Integer)
         _idToLoad = value
     End Sub
 
@@ -227,7 +227,7 @@ Partial Public Class BaseForm
         _dataEntry = False
     End Sub
 
-    Public Sub SetIdToNav(ByVal value As Integer)
+    Public Sub SetIDToNav(ByVal value As Integer)
         _idToNav = value
     End Sub
 
