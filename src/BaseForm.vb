@@ -437,12 +437,8 @@ Partial Public Class BaseForm
     ''' Navigation runs after those handlers.
     ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
-        Dim skipBaseLoad As Boolean
-
         ' In the designer nothing is loaded or navigated; only the base Load runs.
-        skipBaseLoad = Me.DesignMode
-
-        If skipBaseLoad Then
+        If Me.DesignMode Then
             MyBase.OnLoad(e)
             Exit Sub
         End If

@@ -25,26 +25,19 @@ Public Class ReqRemediationForm
 
         RemediationSummaryPanel1.RequirementKey = requirementKey
 
-        Dim Title As String
-        Dim Name As String
-
-        Title = tcRequirementInfo.Title
-        Name = "Some Requirement"
+        Dim requirementName As String = "Some Requirement"
 
         ' The designer title holds the "{0}" template, e.g. "Requirement: {0}" becomes
         ' "Requirement: Some Requirement"; the placeholder is gone after this.
-        tcRequirementInfo.Title = String.Format(Title, Name)
+        tcRequirementInfo.Title = String.Format(tcRequirementInfo.Title, requirementName)
         lblRequirementKey.Text = requirementKey.ToString
-        lblRequirementName.Text = Name
+        lblRequirementName.Text = requirementName
 
     End Sub
 
     Private Sub tcRequirementInfo_CloseButtonClicked() Handles tcRequirementInfo.CloseButtonClicked
-        Dim requirementKey As Integer
-
-        requirementKey = RemediationSummaryPanel1.RequirementKey
         'Chances are there is no remediation data when the requirement key is unset.
-        If requirementKey = 0 Then Exit Sub
+        If RemediationSummaryPanel1.RequirementKey = 0 Then Exit Sub
 
         If MyBase.Modal Then
             MessageBox.Show("Requirement details...")

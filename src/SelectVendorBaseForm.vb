@@ -219,8 +219,7 @@ Public Class SelectVendorBaseForm
     End Sub
 
     Private Sub cboSelectVendor_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSelectVendor.SelectedIndexChanged
-        Dim newVendorId As Integer = CType(cboSelectVendor.SelectedValue, Integer)
-        VendorID = newVendorId
+        VendorID = CType(cboSelectVendor.SelectedValue, Integer)
         ' The name must be set before the title is formatted, since the title reads VendorName.
         SetVendorName(VendorID)
         ' With the default template and no vendor, the title reads "Vendor: <No Vendor Selected>".
