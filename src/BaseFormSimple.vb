@@ -7,7 +7,7 @@ Public Class BaseFormSimple
     ''' Runs when the vendor panel's close button is clicked; its parameters are omitted under
     ''' relaxed delegates.
     ''' </summary>
-    Private Sub ThemedContainer1_CloseButtonClicked() Handles tcVendorSelection.CloseButtonClicked
+    Private Sub tcVendorSelection_CloseButtonClicked() Handles tcVendorSelection.CloseButtonClicked
         MessageBox.Show("base form close clicked")
     End Sub
 End Class

@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class MainForm
 
-    Private Sub ThemedContainer2_CloseButtonClicked() Handles tcRequirementInfo.CloseButtonClicked
+    Private Sub tcRequirementInfo_CloseButtonClicked() Handles tcRequirementInfo.CloseButtonClicked
         MessageBox.Show("Local close button closed")
     End Sub
 
