@@ -18,7 +18,7 @@ Public NotInheritable Class AppMain
         ' Gateway event handler - Light edit
         AddHandler StrataFrameApplication.ShowGateway, AddressOf ShowGateway
 
-        ' Initialize application evebt handler
+        ' Initialize application event handler
         AddHandler StrataFrameApplication.InitializingApplication, AddressOf InitApplication
 
         ' Special event handlers for SetDefaultDataSources and UnhandledExceptionFound events

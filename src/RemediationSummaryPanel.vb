@@ -344,7 +344,7 @@ Public Class RemediationSummaryPanel
 
     Private Sub LoadData()
         ' if something isn't set up in this object which is required, do not try to load data
-        If Not VendorID <> 0 OrElse Not RequirementKey <> 0 Then
+        If VendorID = 0 OrElse RequirementKey = 0 Then
             Return
         End If
         ' load the details ListView
