@@ -1,5 +1,5 @@
 ''' <summary>
-''' The rules that the jobs rest on: vendor change, list requeries and the project header.
+''' The rules that the program's forms rest on: vendor change, list requeries and the project header.
 ''' </summary>
 Public Class RuleTests
     Inherits WindowTests

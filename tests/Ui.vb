@@ -44,8 +44,8 @@ Public MustInherit Class WindowTests
         Return container.Controls.OfType(Of System.Windows.Forms.Button)().Single()
     End Function
 
-    Protected Shared Sub Mouse(ByVal control As Control, ByVal happening As String)
+    Protected Shared Sub Mouse(ByVal control As Control, ByVal eventName As String)
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
-        GetType(Control).GetMethod("On" & happening, Hidden).Invoke(control, {e})
+        GetType(Control).GetMethod("On" & eventName, Hidden).Invoke(control, {e})
     End Sub
 End Class

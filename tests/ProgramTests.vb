@@ -5,9 +5,9 @@ Imports MicroFour.StrataFrame.UI
 Imports MicroFour.StrataFrame.UI.Windows.Forms
 
 ''' <summary>
-''' One test for each of the program's jobs, through its own forms.
+''' One test for each thing the program does, through its own forms.
 ''' </summary>
-Public Class JobTests
+Public Class ProgramTests
     Inherits WindowTests
 
     <Test> Public Sub Start_OpensMainFormAndEndsWhenItCloses()
@@ -18,10 +18,10 @@ Public Class JobTests
             {"ShowLoginAndInitializeForm", "ShowLoginAndInitMainForm"}}
         Dim registered As New List(Of Action)
         For Each pair In handlers
-            Dim happening = GetType(StrataFrameApplication).GetEvent(pair.Key)
-            Dim handler = [Delegate].CreateDelegate(happening.EventHandlerType, GetType(AppMain).GetMethod(pair.Value, Hidden))
-            happening.AddEventHandler(Nothing, handler)
-            registered.Add(Sub() happening.RemoveEventHandler(Nothing, handler))
+            Dim eventInfo = GetType(StrataFrameApplication).GetEvent(pair.Key)
+            Dim handler = [Delegate].CreateDelegate(eventInfo.EventHandlerType, GetType(AppMain).GetMethod(pair.Value, Hidden))
+            eventInfo.AddEventHandler(Nothing, handler)
+            registered.Add(Sub() eventInfo.RemoveEventHandler(Nothing, handler))
         Next
 
         Dim opened As New List(Of Form)
